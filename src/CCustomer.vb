@@ -38,9 +38,7 @@ Public Class CCustomer
 	        'Trap condition where Customer is not old enough.
 	        Dim m_dblRestore As Date = MyBase.DOB
 	        MyBase.DOB = value
-	        ' Age counts calendar-year boundaries, so the minimum applies to birth year, not
-	        ' birthday. The restore passes through the base setter again, so AgeChange may fire
-	        ' twice.
+	        ' The restore passes through the base setter again, so AgeChange may fire twice.
 	        If (Age < mc_intAgeMin) Then
 	            MyBase.DOB = m_dblRestore
 	            Throw New System.Exception(m_strAgeError)

@@ -54,9 +54,10 @@ Public Class CPerson
             If m_dteDOB.Equals(New Date) Then
                 Return 0
             Else
-                ' DateDiff counts year boundaries crossed and ignores month and day, so a December
-                ' birth becomes 1 on the next January 1.
-                Return Convert.ToInt32(DateDiff(DateInterval.Year, m_dteDOB, Now))
+                ' DateDiff counts year boundaries crossed, so take one off before this year's birthday.
+                Dim intAge As Integer = Convert.ToInt32(DateDiff(DateInterval.Year, m_dteDOB, Now))
+                If m_dteDOB.AddYears(intAge) > Now Then intAge -= 1
+                Return intAge
             End If
         End Get
     End Property

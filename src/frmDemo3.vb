@@ -64,7 +64,7 @@ End Sub
 
    ''' <summary>
    ''' On the first click the Age starts at 0, so the 1944 date raises nothing and 1955 reports
-   ''' -11; later clicks report +11 and then -11.
+   ''' -11 (-12 from April 4 to May 4); later clicks report the rise and then the drop.
    ''' </summary>
    Private Sub DemoAgeChange()
 

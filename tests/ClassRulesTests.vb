@@ -1,6 +1,6 @@
 Public Class ClassRulesTests
 
-    'A DOB on January 1 the given number of years ago; Age counts year boundaries from it.
+    'A DOB on January 1 the given number of years ago, so Age is that number.
     Private Function YearsAgo(ByVal intYears As Integer) As Date
         Return New Date(Today.Year - intYears, 1, 1)
     End Function

@@ -55,11 +55,13 @@ Public Class FrmDemo3Tests
 
     <Fact>
     Public Sub AddShowsTheAgeChangeEvent()
+        'From April 4 to May 4 the 1944 birthday has passed this year and the 1955 one has not
+        Dim intDrop As Integer = If(Today >= New Date(Today.Year, 4, 4) AndAlso Today < New Date(Today.Year, 5, 5), 12, 11)
         Fill("Ann Lee", "Bob", "1/1/1980", "Sam", "7")
         ClickAdd()
-        Assert.Equal({"Your age has changed by -11 years"}, m_colMessages)
+        Assert.Equal({"Your age has changed by -" & intDrop & " years"}, m_colMessages)
         ClickAdd()
-        Assert.Equal({"Your age has changed by 11 years", "Your age has changed by -11 years"}, m_colMessages)
+        Assert.Equal({"Your age has changed by " & intDrop & " years", "Your age has changed by -" & intDrop & " years"}, m_colMessages)
     End Sub
 
     <Fact>
@@ -71,7 +73,7 @@ Public Class FrmDemo3Tests
 
     <Fact>
     Public Sub AddListsTheCustomerFromTheFields()
-        Fill("Ann Lee", "Bob", "6/1/" & (Today.Year - 30).ToString(), "Sam", "7")
+        Fill("Ann Lee", "Bob", "1/1/" & (Today.Year - 30).ToString(), "Sam", "7")
         Dim colLines = ClickAdd()
         Assert.Equal({"", "Customer data: ", "Name Ann Lee", "Contact Bob", "Lives in Portland, OR", "Age 30", "Sales $78,000.00", "Is good? True", ""}, colLines.Skip(4).Take(9))
     End Sub
@@ -82,6 +84,10 @@ Public Class FrmDemo3Tests
         Assert.Contains("Age 0", ClickAdd())
         Assert.Contains("invalid date format - ignored", m_colMessages)
         Fill("Ann Lee", "Bob", "1/1/" & (Today.Year - 10).ToString(), "Sam", "7")
+        Assert.Contains("Age 0", ClickAdd())
+        Assert.Contains("Minimum Age must be 18 - ignored", m_colMessages)
+        'Turning 18 tomorrow is still under 18
+        Fill("Ann Lee", "Bob", Today.AddYears(-18).AddDays(1).ToString("M/d/yyyy"), "Sam", "7")
         Assert.Contains("Age 0", ClickAdd())
         Assert.Contains("Minimum Age must be 18 - ignored", m_colMessages)
     End Sub
