@@ -14,9 +14,8 @@ Public Class CEmployee
             Review = m_intReview
         End Get
         Set(ByVal intReview As Integer)
-            ' Out-of-range values are ignored without an error, leaving the previous Review, which
-            ' is 0 on a new employee.
-            If intReview >= mc_intReviewMin And intReview <= mc_intReviewMax Then m_intReview = intReview
+            ' Out-of-range values throw, leaving the previous Review, which is 0 on a new employee.
+            If intReview >= mc_intReviewMin And intReview <= mc_intReviewMax Then m_intReview = intReview Else Throw New System.Exception(m_strInvalidReview)
         End Set
     End Property
  

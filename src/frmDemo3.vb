@@ -129,8 +129,8 @@ End Sub
 
            'Trap input data error by the user for a non-whole number.
            Try
-               ' Convert.ToInt32 throws on non-integer or overflowing text, but a value outside 1
-               ' to 10 is silently dropped by Review, which then stays 0.
+               ' Convert.ToInt32 throws on non-integer or overflowing text, and Review on a value
+               ' outside 1 to 10, which then stays 0.
                .Review = Convert.ToInt32(txtReview.Text())
            Catch e
                MessageBox.Show(e.Message())

@@ -56,13 +56,14 @@ Public Class ClassRulesTests
     Public Sub EmployeeKeepsReviewsOneToTenAndIsGoodAboveFive()
         Dim objEmployee As New CEmployee()
         For Each intReview As Integer In {0, 11}
-            objEmployee.Review = intReview
+            Dim objError = Assert.Throws(Of Exception)(Sub() objEmployee.Review = intReview)
+            Assert.Equal("Please enter a Review rating between 1 and 10", objError.Message)
             Assert.Equal(0, objEmployee.Review)
         Next
         objEmployee.Review = 5
         Assert.False(objEmployee.IsGood())
         objEmployee.Review = 6
-        objEmployee.Review = 11
+        Assert.Throws(Of Exception)(Sub() objEmployee.Review = 11)
         Assert.Equal(6, objEmployee.Review)
         Assert.True(objEmployee.IsGood())
     End Sub

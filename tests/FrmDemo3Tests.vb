@@ -104,10 +104,9 @@ Public Class FrmDemo3Tests
         Fill("Ann Lee", "Bob", "1/1/1980", "Sam", "seven")
         Assert.Contains("Review 0", ClickAdd())
         Assert.Equal(Assert.Throws(Of FormatException)(Function() Convert.ToInt32("seven")).Message, m_colMessages.Last())
-        'Out of range: dropped without a message of its own
         Fill("Ann Lee", "Bob", "1/1/1980", "Sam", "11")
         Assert.Contains("Review 0", ClickAdd())
-        Assert.All(m_colMessages, Sub(strMessage) Assert.StartsWith("Your age has changed", strMessage))
+        Assert.Equal("Please enter a Review rating between 1 and 10", m_colMessages.Last())
     End Sub
 
 End Class
