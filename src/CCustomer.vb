@@ -36,11 +36,11 @@ Public Class CCustomer
 	    End Get
 	    Set
 	        'Trap condition where Customer is not old enough.
-	        Dim m_dblRestore As Date = MyBase.DOB
+	        Dim dteRestore As Date = MyBase.DOB
 	        MyBase.DOB = value
 	        ' The restore passes through the base setter again, so AgeChange may fire twice.
 	        If (Age < mc_intAgeMin) Then
-	            MyBase.DOB = m_dblRestore
+	            MyBase.DOB = dteRestore
 	            Throw New System.Exception(m_strAgeError)
 	        End If
 	    End Set
